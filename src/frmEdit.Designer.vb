@@ -85,7 +85,7 @@ Partial Class frmEdit
         Me.TableLayoutPanel1.ColumnCount = 2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 120.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 360.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.txtDeliverNo, 0, 11)
+        Me.TableLayoutPanel1.Controls.Add(Me.txtDeliverNo, 1, 11)
         Me.TableLayoutPanel1.Controls.Add(Me.Label14, 0, 11)
         Me.TableLayoutPanel1.Controls.Add(Me.Label13, 0, 13)
         Me.TableLayoutPanel1.Controls.Add(Me.Label12, 0, 12)

@@ -138,11 +138,8 @@ Public Class frmEdit
             End If
         End Using
 
-        ' The filter goes on the shared Times table's DefaultView, so anything else bound to that
-        ' view sees it until it is changed.
-        frmMain.BaseData.Tables("Times").DefaultView.RowFilter = strFilter
         ' 配送業者IDでフィルタした時間帯をコンボボックスにセット
-        Dim dtTemp As DataTable = frmMain.BaseData.Tables("Times").DefaultView.ToTable
+        Dim dtTemp As DataTable = New DataView(frmMain.BaseData.Tables("Times"), strFilter, String.Empty, DataViewRowState.CurrentRows).ToTable
         ' ToTable makes a copy with the same column names, so the DisplayMember and ValueMember
         ' set in InitForm still apply.
         cboTime.DataSource = dtTemp
@@ -204,6 +201,8 @@ Public Class frmEdit
     ''' </summary>
     Private Sub btnClearShop_Click(sender As System.Object, e As System.EventArgs) Handles btnClearShop.Click
         ' コンボをクリアする
+        ' Set twice: under Mono the first -1 moves a bound list back to its first row.
+        cboShop.SelectedIndex = -1
         cboShop.SelectedIndex = -1
     End Sub
 
@@ -212,6 +211,8 @@ Public Class frmEdit
     ''' </summary>
     Private Sub btnClearTime_Click(sender As System.Object, e As System.EventArgs) Handles btnClearTime.Click
         ' コンボをクリアする
+        ' Set twice: under Mono the first -1 moves a bound list back to its first row.
+        cboTime.SelectedIndex = -1
         cboTime.SelectedIndex = -1
     End Sub
 
@@ -220,6 +221,8 @@ Public Class frmEdit
     ''' </summary>
     Private Sub btnClearDeliverer_Click(sender As System.Object, e As System.EventArgs) Handles btnClearDeliverer.Click
         ' コンボをクリアする(時間帯も併せて)
+        ' Set twice: under Mono the first -1 moves a bound list back to its first row.
+        cboDeliverer.SelectedIndex = -1
         cboDeliverer.SelectedIndex = -1
         ' Clearing the carrier rebinds cboTime through its change handler, so the time selection
         ' is cleared after that.
@@ -280,13 +283,13 @@ Public Class frmEdit
     ''' </summary>
     Private Sub DispData()
         ' ステータス
-        cboStat.SelectedValue = PRP_OrderRow.Cells("StatID").Value.ToString
+        cboStat.SelectedValue = PRP_OrderRow.Cells("StatID").Value
 
         ' 品名
         txtOrderName.Text = PRP_OrderRow.Cells("OrderName").Value.ToString
 
         ' ショップ
-        cboShop.SelectedValue = PRP_OrderRow.Cells("ShopID").Value.ToString
+        cboShop.SelectedValue = PRP_OrderRow.Cells("ShopID").Value
 
         ' モール名
         lblMallName.Text = PRP_OrderRow.Cells("MallName").Value.ToString
@@ -317,10 +320,10 @@ Public Class frmEdit
         If dtpArrival.Checked Then dtpArrival.Value = DateUtil.StrDate(PRP_OrderRow.Cells("ArrivalDate").Value.ToString)
 
         ' 配送業者
-        cboDeliverer.SelectedValue = PRP_OrderRow.Cells("DelivererID").Value.ToString
+        cboDeliverer.SelectedValue = PRP_OrderRow.Cells("DelivererID").Value
 
         ' 時間帯
-        cboTime.SelectedValue = PRP_OrderRow.Cells("TimeID").Value.ToString
+        cboTime.SelectedValue = PRP_OrderRow.Cells("TimeID").Value
 
         ' 配送番号
         txtDeliverNo.Text = PRP_OrderRow.Cells("DeliverNo").Value.ToString

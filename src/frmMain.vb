@@ -286,7 +286,7 @@ Public Class frmMain
         End Using
 
         ' A value of only whitespace counts as not set.
-        If Data.Trim.Equals(String.Empty) Then
+        If Trim(Data).Equals(String.Empty) Then
             Call Me.ShowError(MenuText & "は設定されていません")
             Exit Sub
         End If
@@ -336,7 +336,7 @@ Public Class frmMain
             End If
         End Using
 
-        If URLData.Trim.Equals(String.Empty) Then
+        If Trim(URLData).Equals(String.Empty) Then
             Call Me.ShowError("URLは設定されていません")
             Exit Sub
         End If

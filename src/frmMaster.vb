@@ -102,6 +102,8 @@ Public Class frmMaster
     '---------------------------------------
     Private Sub btnClearMall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMall.Click
 
+        ' Set twice: under Mono the first -1 moves a bound list back to its first row.
+        cboMall.SelectedIndex = -1
         cboMall.SelectedIndex = -1
 
     End Sub

@@ -27,7 +27,7 @@ Friend Module Ui
     End Function
 
     ''' <summary>Shows frmMain on a UI thread of its own, runs body, then closes every form.</summary>
-    Friend Sub Run(body As Action(Of MOManager.frmMain))
+    Friend Sub Run(body As Action(Of MOManager.frmMain), Optional prepare As Action = Nothing)
         Dim err As ExceptionDispatchInfo = Nothing
         Dim t As New Thread(
             Sub()
@@ -35,16 +35,18 @@ Friend Module Ui
                 AddHandler timer.Tick, AddressOf OnTick
                 Try
                     NewWorkDir()
-                    Steps.Clear() : Messages.Clear() : Unexpected = Nothing
+                    If prepare IsNot Nothing Then prepare()
+                    Steps.Clear() : Messages.Clear() : Unexpected = Nothing : StepError = Nothing
                     timer.Start()
                     Dim main As MOManager.frmMain = MOManager.My.MyProject.Forms.frmMain
                     main.Show()
                     Application.DoEvents()
                     body(main)
+                    If StepError IsNot Nothing Then StepError.Throw()
                     Assert.Null(Unexpected)
                     Assert.Empty(Steps)
                 Catch ex As Exception
-                    err = ExceptionDispatchInfo.Capture(ex)
+                    err = If(StepError, ExceptionDispatchInfo.Capture(ex))
                 Finally
                     timer.Dispose()
                     MOManager.My.MyProject.Forms.frmEdit = Nothing
@@ -73,8 +75,11 @@ Friend Module Ui
     End Function
 
     Private Waited As Integer
+    Private Pending As Boolean
+    Private StepError As ExceptionDispatchInfo
 
     Private Sub OnTick(sender As Object, e As EventArgs)
+        If Pending Then Return
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None)
         If top Is Nothing Then Waited = 0 : Return
         If Steps.Count = 0 Then
@@ -87,12 +92,46 @@ Friend Module Ui
             Return
         End If
         Waited = 0
-        Steps.Dequeue()(top)
+        ' The step runs outside this handler, so that the timer goes on answering the dialogs the
+        ' step opens.
+        Dim action As Action(Of Form) = Steps.Dequeue()
+        Pending = True
+        top.BeginInvoke(New Action(
+            Sub()
+                Pending = False
+                Try
+                    action(top)
+                Catch ex As Exception
+                    If StepError Is Nothing Then StepError = ExceptionDispatchInfo.Capture(ex)
+                    top.DialogResult = DialogResult.Cancel
+                End Try
+            End Sub))
     End Sub
 
     ''' <summary>Calls a private member of the program, as its own handlers do.</summary>
     Friend Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    ''' <summary>Adds a row, its values in column order, to a table of the working folder's Data.</summary>
+    Friend Sub AddRow(file As String, ParamArray values() As Object)
+        Dim table As DataTable = ReadData(file)
+        table.Rows.Add(values)
+        Using db As New MOManager.XMLDatabase.XmlDb(".\Data", file, Text.Encoding.UTF8)
+            Assert.True(db.SaveAll(table))
+        End Using
+    End Sub
+
+    ''' <summary>Does Windows' part of a right click on a grid row: raises RowContextMenuStripNeeded.</summary>
+    Friend Sub RowMenu(grid As DataGridView, index As Integer)
+        Dim e As Object = Activator.CreateInstance(GetType(DataGridViewRowContextMenuStripNeededEventArgs),
+                                                   BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance, Nothing, {index}, Nothing)
+        CallPrivate(grid, "OnRowContextMenuStripNeeded", e)
+    End Sub
+
+    ''' <summary>The grid row that lists the order.</summary>
+    Friend Function RowOf(main As MOManager.frmMain, orderID As Integer) As Integer
+        Return main.dgvMain.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OrderID").Value) = orderID).Index
     End Function
 
     ''' <summary>Reads a table of the working folder's Data as the program's XmlDb reads it.</summary>
