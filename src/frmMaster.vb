@@ -162,6 +162,9 @@ Public Class frmMaster
         '対象データによる初期処理
         'Tab表示制御
         Dim dicTab As New Dictionary(Of String, TabPage) From {{"Shops", tbpShop}, {"Malls", tbpMall}, {"Times", tbpTime}, {"Deliverers", tbpDeliverer}}
+        ' The page is selected first: under Mono, removing the selected page leaves the one that is
+        ' left hidden.
+        TabControl1.SelectedTab = dicTab(PRP_Master)
         For Each tbp As TabPage In dicTab.Values
             ' Only the page for PRP_Master is kept. PRP_Master must be one of the four keys here,
             ' or the lookup throws.
@@ -213,7 +216,7 @@ Public Class frmMaster
         Select Case PRP_Master
             Case "Shops"
                 txtShopName.Text = drwData("ShopName").ToString
-                cboMall.SelectedValue = drwData("MallID").ToString
+                cboMall.SelectedValue = drwData("MallID")
                 txtShopURL.Text = drwData("ShopURL").ToString
                 txtShopRemark.Text = drwData("Remark").ToString
             Case "Malls"

@@ -43,13 +43,14 @@ Public Class OrderTests
         Run(Sub(main)
                 Answer(Sub(f)
                            Dim ed As frmEdit = CType(f, frmEdit)
+                           ed.cboStat.SelectedIndex = 0
                            ed.txtURL.Text = "ftp://shop.example"
                            ed.btnOK.PerformClick()
                        End Sub,
                        Box(DialogResult.OK),
                        Sub(f)
                            Dim ed As frmEdit = CType(f, frmEdit)
-                           Assert.Same(ed.cboStat, ed.ActiveControl)
+                           Assert.Same(ed.txtOrderName, ed.ActiveControl)
                            ed.cboShop.SelectedIndex = 1
                            Assert.Equal("楽天", ed.lblMallName.Text)
                            ed.btnClearShop.PerformClick()
@@ -67,7 +68,7 @@ Public Class OrderTests
                        End Sub)
                 main.btnNew.PerformClick()
 
-                Assert.Equal("ステータスが選択されていません" & vbCrLf & "品名が入力されていません" & vbCrLf &
+                Assert.Equal("品名が入力されていません" & vbCrLf &
                              "URLは「http://」または「https://」で始まる文字列を指定してください", Messages.Single)
                 Dim saved As DataRow = ReadData("Orders.xml").Select("OrderID = 4").Single
                 Assert.Equal({1, 0, 0, 0}, {saved("StatID"), saved("ShopID"), saved("TimeID"), saved("DelivererID")})
