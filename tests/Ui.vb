@@ -76,12 +76,14 @@ Friend Module Ui
 
     Private Waited As Integer
     Private Pending As Boolean
+    ''' <summary>Dialogs whose step is running; a step may pump messages without opening another.</summary>
+    Private ReadOnly Busy As New HashSet(Of Form)
     Private StepError As ExceptionDispatchInfo
 
     Private Sub OnTick(sender As Object, e As EventArgs)
         If Pending Then Return
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None)
-        If top Is Nothing Then Waited = 0 : Return
+        If top Is Nothing OrElse Busy.Contains(top) Then Waited = 0 : Return
         If Steps.Count = 0 Then
             ' A dialog that no step answers would hang the test: note it and close it.
             Waited += 1
@@ -99,11 +101,14 @@ Friend Module Ui
         top.BeginInvoke(New Action(
             Sub()
                 Pending = False
+                Busy.Add(top)
                 Try
                     action(top)
                 Catch ex As Exception
                     If StepError Is Nothing Then StepError = ExceptionDispatchInfo.Capture(ex)
                     top.DialogResult = DialogResult.Cancel
+                Finally
+                    Busy.Remove(top)
                 End Try
             End Sub))
     End Sub
