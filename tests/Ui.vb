@@ -33,8 +33,9 @@ Friend Module Ui
             Sub()
                 Dim timer As New System.Windows.Forms.Timer With {.Interval = 30}
                 AddHandler timer.Tick, AddressOf OnTick
+                Dim dir As String = Nothing
                 Try
-                    NewWorkDir()
+                    dir = NewWorkDir()
                     If prepare IsNot Nothing Then prepare()
                     Steps.Clear() : Messages.Clear() : Unexpected = Nothing : StepError = Nothing
                     timer.Start()
@@ -51,6 +52,7 @@ Friend Module Ui
                     timer.Dispose()
                     MOManager.My.MyProject.Forms.frmEdit = Nothing
                     MOManager.My.MyProject.Forms.frmMain = Nothing
+                    If dir IsNot Nothing Then Directory.Delete(dir, True)
                 End Try
             End Sub)
         t.SetApartmentState(ApartmentState.STA)

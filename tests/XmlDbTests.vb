@@ -4,10 +4,16 @@ Imports System.Text
 Imports MOManager.XMLDatabase
 
 Public Class XmlDbTests
+    Implements IDisposable
+
     Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "MOManagerTests", Guid.NewGuid.ToString("N"))
 
     Public Sub New()
         Directory.CreateDirectory(Dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Dir, True)
     End Sub
 
     ''' <summary>Writes Items.xml: (Id Int32, Name String, Flag Boolean) rows 1 a False, 2 b True, 3 b False.</summary>
