@@ -16,7 +16,7 @@ Friend Module Ui
     Private Unexpected As String
 
     ''' <summary>Makes a new working folder with a copy of Data and makes it current.</summary>
-    Friend Function NewWorkDir() As String
+    Private Function NewWorkDir() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "MOManagerTests", Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(dir, "Data"))
         For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data"))
@@ -77,13 +77,11 @@ Friend Module Ui
     End Function
 
     Private Waited As Integer
-    Private Pending As Boolean
-    ''' <summary>Dialogs whose step is running; a step may pump messages without opening another.</summary>
+    ''' <summary>Dialogs whose step is queued or running; a step may pump messages without opening another.</summary>
     Private ReadOnly Busy As New HashSet(Of Form)
     Private StepError As ExceptionDispatchInfo
 
     Private Sub OnTick(sender As Object, e As EventArgs)
-        If Pending Then Return
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None)
         If top Is Nothing OrElse Busy.Contains(top) Then Waited = 0 : Return
         If Steps.Count = 0 Then
@@ -99,11 +97,9 @@ Friend Module Ui
         ' The step runs outside this handler, so that the timer goes on answering the dialogs the
         ' step opens.
         Dim action As Action(Of Form) = Steps.Dequeue()
-        Pending = True
+        Busy.Add(top)
         top.BeginInvoke(New Action(
             Sub()
-                Pending = False
-                Busy.Add(top)
                 Try
                     action(top)
                 Catch ex As Exception
