@@ -155,7 +155,9 @@ Public Class frmMaster
             cboData.DisplayMember = dicDisp(PRP_Master)
             cboData.ValueMember = dicVal(PRP_Master)
             ' Nothing counts as loaded until the user picks a row. That pick fires
-            ' SelectedIndexChanged, which loads the fields.
+            ' SelectedIndexChanged, which loads the fields. Set twice: under Mono the first -1
+            ' moves a bound list back to its first row.
+            cboData.SelectedIndex = -1
             cboData.SelectedIndex = -1
         End If
 
@@ -354,15 +356,15 @@ Public Class frmMaster
                 End Select
                 ' New rows always start out not flagged for removal.
                 drw("DelFlag") = False
-                ' The row goes into the shared in-memory table first, because SaveAll writes the
-                ' file from that table.
+                ' The row also goes into the shared in-memory table, from which frmEdit selects it.
+                ' InsertRows appends it to the file, so flagged rows stay there.
                 frmMain.BaseData.Tables(PRP_Master).Rows.Add(drw)
 
                 'XMLデータベースの処理
                 Using xdb As New XmlDb(".\Data", PRP_Master & ".xml", System.Text.Encoding.UTF8)
 
                     'データの登録
-                    If xdb.SaveAll(frmMain.BaseData.Tables(PRP_Master), "", "", Nothing) Then
+                    If xdb.InsertRows(New DataRow() {drw}, "", "", Nothing) Then
                         blnRtn = True
                     Else
                         MsgBox("データの登録が失敗しました" & vbCrLf & xdb.Exception.Message, MsgBoxStyle.Exclamation, "登録エラー")

@@ -38,11 +38,15 @@ Public Class DateUtilTests
     End Sub
 
     <Fact>
-    Public Sub NextIdIsOneMoreThanTheHighestOrOneForAnEmptyTable()
+    Public Sub NextIdIsOneMoreThanTheHighestInTheFileOrOneForAnEmptyFile()
         Run(Sub(main)
                 Assert.Equal("42", MOManager.modCommon.GetNextID("Malls"))
-                main.BaseData.Tables("Orders").Rows.Clear()
+                Dim orders As DataTable = ReadData("Orders.xml")
+                orders.Rows.Clear()
+                Using db As New MOManager.XMLDatabase.XmlDb(".\Data", "Orders.xml", Text.Encoding.UTF8)
+                    Assert.True(db.SaveAll(orders))
+                End Using
                 Assert.Equal("1", MOManager.modCommon.GetNextID("Orders"))
-            End Sub, Sub() AddRow("Malls.xml", 41, "楽天", "", "", False))
+            End Sub, Sub() AddRow("Malls.xml", 41, "楽天", "", "", True))
     End Sub
 End Class

@@ -32,17 +32,38 @@ Public Class MasterTests
                 Assert.Equal("ショップ名が入力されていません", Messages.Single)
                 Assert.Equal({2, 0}, ReadData("Shops.xml").Select("ShopName = 'お茶屋'").Single.ItemArray.Where(Function(v) TypeOf v Is Integer))
 
+                ' A new mall from a picked shop leaves nothing picked.
                 Answer(Sub(f)
                            Master(f).cboData.SelectedIndex = 0
                            Assert.Equal(1, Master(f).cboMall.SelectedValue)
                            Master(f).cboData.SelectedIndex = 1
+                           Master(f).btnNewMall.PerformClick()
+                           Assert.Equal(-1, Master(f).cboData.SelectedIndex)
+                           Master(f).cboData.SelectedIndex = 1
                            Master(f).chkDelShop.Checked = True
+                           Master(f).btnUpdate.PerformClick()
+                       End Sub,
+                       Sub(f)
+                           Master(f).txtMallName.Text = "本のモール"
                            Master(f).btnUpdate.PerformClick()
                        End Sub, Box(DialogResult.Yes))
                 main.mniShop.PerformClick()
                 Assert.True(ReadData("Shops.xml").Select("ShopID = 2").Single()("DelFlag"))
                 Assert.Equal({"Amazon JP"}, main.BaseData.Tables("Shops").Rows.Cast(Of DataRow).Select(Function(r) r("ShopName")))
-            End Sub, AddressOf Rakuten)
+
+                ' A new shop takes max + 1 over the file, flagged rows included, and the flagged row stays.
+                Answer(Sub(f)
+                           Master(f).txtShopName.Text = "本屋"
+                           Master(f).btnUpdate.PerformClick()
+                       End Sub)
+                main.mniShop.PerformClick()
+                Assert.Equal({"1 Amazon JP False", "2 お茶屋 True", "3 本屋 False"}, ReadData("Shops.xml").Rows.Cast(Of DataRow).Select(Function(r) $"{r("ShopID")} {r("ShopName")} {r("DelFlag")}"))
+                Assert.Equal({"", "楽天", "本のモール"}, ReadData("Malls.xml").Rows.Cast(Of DataRow).Select(Function(r) r("MallName")))
+                Assert.Equal("", main.dgvMain.Rows(RowOf(main, 2)).Cells("ShopName").Value.ToString)
+            End Sub, Sub()
+                         Rakuten()
+                         AddRow("Orders.xml", 2, 1, "緑茶", 2, DBNull.Value, DBNull.Value, DBNull.Value, DBNull.Value, DBNull.Value, 0, 0, "", "", "")
+                     End Sub)
     End Sub
 
     <Fact>
