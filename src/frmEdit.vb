@@ -473,7 +473,9 @@ Public Class frmEdit
                         MsgBox("データの登録が失敗しました" + vbCrLf + objDB.Exception.Message, _
                                MsgBoxStyle.Exclamation, _
                                "登録エラー")
-                        ' On failure bolRet stays False, so btnOK_Click leaves the dialog open.
+                        ' On failure bolRet stays False, so btnOK_Click leaves the dialog open. The row
+                        ' is taken out again, so that 登録 can add it once more.
+                        frmMain.BaseData.Tables("Orders").Rows.Remove(newrow)
                         bolRet = False
                     Else
                         bolRet = True

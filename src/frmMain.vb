@@ -54,6 +54,7 @@ Public Class frmMain
         If Me.ReadAllData = False Then
             ' ReadAllData has already shown its error message.
             Me.Close()
+            Exit Sub
         End If
 
         'データを表示する
@@ -232,8 +233,12 @@ Public Class frmMain
             'XMLファイルを保存
             Using db As New MOManager.XMLDatabase.XmlDb(CNS_DataPath, "Orders.xml", System.Text.Encoding.UTF8)
                 ' SaveAll writes the whole in-memory Orders table to the file, so this table has
-                ' to hold every order, not a filtered subset.
-                Call db.SaveAll(Me.BaseData.Tables("Orders"), "", "", Nothing)
+                ' to hold every order, not a filtered subset. If it fails, the data are read again,
+                ' so the order is listed as the file still holds it.
+                If db.SaveAll(Me.BaseData.Tables("Orders"), "", "", Nothing) = False Then
+                    Call Me.ShowError("データの削除が失敗しました" & vbCrLf & db.Exception.Message)
+                    Call Me.ReadAllData()
+                End If
                 Call Me.DispData()
             End Using
         End If

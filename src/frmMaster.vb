@@ -87,12 +87,15 @@ Public Class frmMaster
     Private Sub btnNewMall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewMall.Click
 
         ' Opens a second instance of this form to add a mall. On OK the form is set up again so
-        ' cboMall offers the new mall.
+        ' cboMall offers the new mall, and the shop picked in 対象データ is picked again, so that
+        ' 登録 still updates it.
         Dim frm As New frmMaster
         frm.Mode = EditMode.NewData
         frm.Master = "Malls"
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim intData As Integer = cboData.SelectedIndex
             Call InitForm()
+            cboData.SelectedIndex = intData
         End If
         frm.Dispose()
 
@@ -356,15 +359,15 @@ Public Class frmMaster
                 End Select
                 ' New rows always start out not flagged for removal.
                 drw("DelFlag") = False
-                ' The row also goes into the shared in-memory table, from which frmEdit selects it.
-                ' InsertRows appends it to the file, so flagged rows stay there.
-                frmMain.BaseData.Tables(PRP_Master).Rows.Add(drw)
+                ' InsertRows appends the row to the file, so flagged rows stay there. Once it is saved,
+                ' the row also goes into the shared in-memory table, from which frmEdit selects it.
 
                 'XMLデータベースの処理
                 Using xdb As New XmlDb(".\Data", PRP_Master & ".xml", System.Text.Encoding.UTF8)
 
                     'データの登録
                     If xdb.InsertRows(New DataRow() {drw}, "", "", Nothing) Then
+                        frmMain.BaseData.Tables(PRP_Master).Rows.Add(drw)
                         blnRtn = True
                     Else
                         MsgBox("データの登録が失敗しました" & vbCrLf & xdb.Exception.Message, MsgBoxStyle.Exclamation, "登録エラー")

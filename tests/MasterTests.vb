@@ -32,14 +32,13 @@ Public Class MasterTests
                 Assert.Equal("ショップ名が入力されていません", Messages.Single)
                 Assert.Equal({2, 0}, ReadData("Shops.xml").Select("ShopName = 'お茶屋'").Single.ItemArray.Where(Function(v) TypeOf v Is Integer))
 
-                ' A new mall from a picked shop leaves nothing picked.
+                ' A new mall from a picked shop keeps the shop picked, so the flag below goes to it.
                 Answer(Sub(f)
                            Master(f).cboData.SelectedIndex = 0
                            Assert.Equal(1, Master(f).cboMall.SelectedValue)
                            Master(f).cboData.SelectedIndex = 1
                            Master(f).btnNewMall.PerformClick()
-                           Assert.Equal(-1, Master(f).cboData.SelectedIndex)
-                           Master(f).cboData.SelectedIndex = 1
+                           Assert.Equal({1, "お茶屋"}, {Master(f).cboData.SelectedIndex, Master(f).txtShopName.Text})
                            Master(f).chkDelShop.Checked = True
                            Master(f).btnUpdate.PerformClick()
                        End Sub,

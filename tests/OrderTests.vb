@@ -15,6 +15,10 @@ Public Class OrderTests
     <Fact>
     Public Sub NewOrderIsSavedWithTheNextIdAndListed()
         Run(Sub(main)
+                ' Orders.xml is held open, so the first 登録 cannot write it. Mono empties the file
+                ' before it refuses, so its text is put back before the second 登録.
+                Dim text As Byte() = IO.File.ReadAllBytes("Data/Orders.xml")
+                Dim lock As New IO.FileStream("Data/Orders.xml", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 Answer(Sub(f)
                            Dim ed As frmEdit = CType(f, frmEdit)
                            ed.cboStat.SelectedIndex = 1
@@ -26,9 +30,16 @@ Public Class OrderTests
                            ed.cboTime.SelectedIndex = 2
                            ed.txtURL.Text = "https://shop.example/book"
                            ed.btnOK.PerformClick()
+                       End Sub, Box(DialogResult.OK),
+                       Sub(f)
+                           lock.Dispose()
+                           IO.File.WriteAllBytes("Data/Orders.xml", text)
+                           CType(f, frmEdit).btnOK.PerformClick()
                        End Sub)
                 main.btnNew.PerformClick()
 
+                Assert.StartsWith("データの登録が失敗しました", Messages.Single)
+                Assert.Equal(2, ReadData("Orders.xml").Rows.Count)
                 Dim saved As DataRow = ReadData("Orders.xml").Select("OrderID = 2").Single
                 Assert.Equal({2, 1, 3, 1}, {saved("StatID"), saved("ShopID"), saved("TimeID"), saved("DelivererID")})
                 Assert.Equal(New Date(2026, 12, 1), saved("OrderDate"))
@@ -108,11 +119,24 @@ Public Class OrderTests
                 main.mniDelete.PerformClick()
                 Assert.Equal(1, ReadData("Orders.xml").Rows.Count)
 
+                ' Orders.xml is held open, so this 削除 cannot write it. Mono empties the file before
+                ' it refuses, so its text is put back while the error is shown.
+                Dim text As Byte() = IO.File.ReadAllBytes("Data/Orders.xml")
+                Dim lock As New IO.FileStream("Data/Orders.xml", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                Answer(Box(DialogResult.Yes), Sub(f)
+                                                  lock.Dispose()
+                                                  IO.File.WriteAllBytes("Data/Orders.xml", text)
+                                                  Box(DialogResult.OK)(f)
+                                              End Sub)
+                main.mniDelete.PerformClick()
+                Assert.StartsWith("データの削除が失敗しました", Messages.Last)
+                Assert.Equal(1, main.dgvMain.Rows.Count)
+
                 Answer(Box(DialogResult.Yes))
                 main.mniDelete.PerformClick()
                 Assert.Equal(0, ReadData("Orders.xml").Rows.Count)
                 Assert.Equal(0, main.dgvMain.Rows.Count)
-                Assert.Equal({"季刊 乃木坂 2015夏を削除しますか？", "季刊 乃木坂 2015夏を削除しますか？"}, Messages)
+                Assert.Equal(4, Messages.Count)
             End Sub)
     End Sub
 

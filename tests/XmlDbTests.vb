@@ -48,6 +48,16 @@ Public Class XmlDbTests
     End Sub
 
     <Fact>
+    Public Sub SaveAllThatCannotSerializeLeavesTheFileAsItWas()
+        Dim db As XmlDb = Items()
+        Dim bad As New DataTable("Items")
+        bad.Columns.Add("Id", GetType(Exception))
+        bad.Rows.Add(New Exception("x"))
+        Assert.False(db.SaveAll(bad))
+        Assert.Equal({"1aFalse", "2bTrue", "3bFalse"}, Names(db))
+    End Sub
+
+    <Fact>
     Public Sub SelectRowsFiltersWithTheOptionAppended()
         Dim table As New DataTable
         Assert.True(Items().SelectRows(table, "Name = 'b'", "AND Flag = False"))

@@ -321,10 +321,13 @@ Public Class XmlDb
             End If
 
             Dim xmlSerializer As New Xml.Serialization.XmlSerializer(GetType(DataTable))
-            ' False overwrites the file, which is emptied as soon as it is opened.
-            Dim xmlWriter As New StreamWriter(FileFullPath, False, Encode)
+            ' The table is written to memory first, so a failing serializer leaves the file as it
+            ' was; the file is overwritten only with the whole text.
+            Dim xmlBuffer As New MemoryStream
+            Dim xmlWriter As New StreamWriter(xmlBuffer, Encode)
             xmlSerializer.Serialize(xmlWriter, Data)
             xmlWriter.Close()
+            System.IO.File.WriteAllBytes(FileFullPath, xmlBuffer.ToArray)
         Catch ex As Exception
             Throw ex
         End Try
