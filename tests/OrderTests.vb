@@ -15,10 +15,8 @@ Public Class OrderTests
     <Fact>
     Public Sub NewOrderIsSavedWithTheNextIdAndListed()
         Run(Sub(main)
-                ' Orders.xml is held open, so the first 登録 cannot write it. Mono empties the file
-                ' before it refuses, so its text is put back before the second 登録.
-                Dim text As Byte() = IO.File.ReadAllBytes("Data/Orders.xml")
-                Dim lock As New IO.FileStream("Data/Orders.xml", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                ' The first 登録 cannot write Orders.xml; the second can.
+                Dim release As Action = HoldOpen("Orders.xml")
                 Answer(Sub(f)
                            Dim ed As frmEdit = CType(f, frmEdit)
                            ed.cboStat.SelectedIndex = 1
@@ -32,15 +30,15 @@ Public Class OrderTests
                            ed.btnOK.PerformClick()
                        End Sub, Box(DialogResult.OK),
                        Sub(f)
-                           lock.Dispose()
-                           IO.File.WriteAllBytes("Data/Orders.xml", text)
+                           release()
                            CType(f, frmEdit).btnOK.PerformClick()
                        End Sub)
                 main.btnNew.PerformClick()
 
                 Assert.StartsWith("データの登録が失敗しました", Messages.Single)
-                Assert.Equal(2, ReadData("Orders.xml").Rows.Count)
-                Dim saved As DataRow = ReadData("Orders.xml").Select("OrderID = 2").Single
+                Dim orders As DataTable = ReadData("Orders.xml")
+                Assert.Equal(2, orders.Rows.Count)
+                Dim saved As DataRow = orders.Select("OrderID = 2").Single
                 Assert.Equal({2, 1, 3, 1}, {saved("StatID"), saved("ShopID"), saved("TimeID"), saved("DelivererID")})
                 Assert.Equal(New Date(2026, 12, 1), saved("OrderDate"))
                 Assert.Equal(DBNull.Value, saved("ArrivalDate"))
@@ -119,13 +117,10 @@ Public Class OrderTests
                 main.mniDelete.PerformClick()
                 Assert.Equal(1, ReadData("Orders.xml").Rows.Count)
 
-                ' Orders.xml is held open, so this 削除 cannot write it. Mono empties the file before
-                ' it refuses, so its text is put back while the error is shown.
-                Dim text As Byte() = IO.File.ReadAllBytes("Data/Orders.xml")
-                Dim lock As New IO.FileStream("Data/Orders.xml", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                ' This 削除 cannot write Orders.xml; it is let go while the error is shown.
+                Dim release As Action = HoldOpen("Orders.xml")
                 Answer(Box(DialogResult.Yes), Sub(f)
-                                                  lock.Dispose()
-                                                  IO.File.WriteAllBytes("Data/Orders.xml", text)
+                                                  release()
                                                   Box(DialogResult.OK)(f)
                                               End Sub)
                 main.mniDelete.PerformClick()

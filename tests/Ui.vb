@@ -137,6 +137,20 @@ Friend Module Ui
         Return main.dgvMain.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OrderID").Value) = orderID).Index
     End Function
 
+    ''' <summary>
+    ''' Holds a file of the working folder's Data open, so that the program cannot write it. The
+    ''' returned action lets it go and puts its text back: Mono empties the file before it refuses.
+    ''' </summary>
+    Friend Function HoldOpen(file As String) As Action
+        Dim name As String = Path.Combine("Data", file)
+        Dim text As Byte() = IO.File.ReadAllBytes(name)
+        Dim lock As New FileStream(name, FileMode.Open, FileAccess.Read, FileShare.Read)
+        Return Sub()
+                   lock.Dispose()
+                   IO.File.WriteAllBytes(name, text)
+               End Sub
+    End Function
+
     ''' <summary>Reads a table of the working folder's Data as the program's XmlDb reads it.</summary>
     Friend Function ReadData(file As String) As DataTable
         Dim table As New DataTable
