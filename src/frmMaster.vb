@@ -117,7 +117,7 @@ Public Class frmMaster
 
         '削除しようとしている場合Confirm
         If chkDelShop.Checked OrElse chkDelMall.Checked OrElse chkDelTime.Checked OrElse chkDelDeliverer.Checked Then
-            Select Case MsgBox("このデータを削除してよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.DefaultButton3, "削除確認")
+            Select Case MsgBox("このデータを削除してよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "削除確認")
                 Case MsgBoxResult.Yes
                     If Me.DeleteData() Then
                         Me.DialogResult = Windows.Forms.DialogResult.OK
