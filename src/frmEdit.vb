@@ -139,10 +139,9 @@ Public Class frmEdit
         End Using
 
         ' 配送業者IDでフィルタした時間帯をコンボボックスにセット
-        Dim dtTemp As DataTable = New DataView(frmMain.BaseData.Tables("Times"), strFilter, String.Empty, DataViewRowState.CurrentRows).ToTable
         ' ToTable makes a copy with the same column names, so the DisplayMember and ValueMember
         ' set in InitForm still apply.
-        cboTime.DataSource = dtTemp
+        cboTime.DataSource = New DataView(frmMain.BaseData.Tables("Times"), strFilter, String.Empty, DataViewRowState.CurrentRows).ToTable
     End Sub
 
     ''' <summary>
@@ -394,8 +393,7 @@ Public Class frmEdit
                 ' Rows.Add.
                 Dim newrow As DataRow = frmMain.BaseData.Tables("Orders").NewRow
                 ' 受注ID
-                Dim nextid As String = modCommon.GetNextID("Orders")
-                newrow("OrderID") = nextid
+                newrow("OrderID") = modCommon.GetNextID("Orders")
                 ' ステータス
                 newrow("StatID") = cboStat.SelectedValue
                 ' 品名

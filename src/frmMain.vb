@@ -506,7 +506,7 @@ Public Class frmMain
     Private Sub SetRowColor()
         ' Today as a yyyyMMdd integer, e.g. 29 May 2015 gives 20150529, so a plain integer
         ' comparison orders dates the same way as the calendar.
-        Dim TodayValue As Integer = Integer.Parse(CDate(Today).ToString("yyyyMMdd"))
+        Dim TodayValue As Integer = Integer.Parse(Today.ToString("yyyyMMdd"))
 
         For Each row As DataGridViewRow In Me.dgvMain.Rows
             ' The cell holds DateToStr output such as "2015/05/29". Removing the slashes gives the
@@ -527,7 +527,7 @@ Public Class frmMain
                     Dim EndTime As String = row.Cells("EndTime").Value.ToString
                     ' The current time as an HHmm integer, e.g. 14:05 gives 1405, matching the
                     ' four-digit StartTime and EndTime strings of the Times master.
-                    Dim TimeValue As Integer = Integer.Parse(CDate(Now).ToString("HHmm"))
+                    Dim TimeValue As Integer = Integer.Parse(Now.ToString("HHmm"))
 
                     ' The window includes its start and excludes its end. With 0800 to 1200 the
                     ' row is red from 08:00 through 11:59 and yellow from 12:00. Both times must

@@ -299,8 +299,7 @@ Public Class frmMaster
         End Select
 
         If Not blnRtn Then
-            Dim msg As String = String.Join(vbCrLf, lstMsg.ToArray)
-            MsgBox(msg, vbExclamation, "入力エラー")
+            MsgBox(String.Join(vbCrLf, lstMsg.ToArray), vbExclamation, "入力エラー")
             ' blnRtn is False only after at least one control was added, so focus goes to the
             ' first failing field in check order.
             lstCtrl(0).Focus()
@@ -440,7 +439,6 @@ Public Class frmMaster
     Private Function DeleteData() As Boolean
 
         Dim blnRtn As Boolean
-        Dim blnUpdate As Boolean = False
 
         '更新する値を定義
         Dim newValue As New Dictionary(Of String, Object)

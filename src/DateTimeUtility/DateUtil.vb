@@ -89,9 +89,8 @@ Public Class DateUtil
         Dim y As Integer = Integer.Parse(v.Substring(0, 4))
         Dim m As Integer = Integer.Parse(v.Substring(4, 2))
         Dim d As Integer = Integer.Parse(v.Substring(6, 2))
-        Dim WorkDate As New DateTime(y, m, d)
 
-        Return SetNullTime(WorkDate)
+        Return SetNullTime(New DateTime(y, m, d))
     End Function
 End Class
 
