@@ -88,9 +88,9 @@ Public Class frmEdit
         Dim strMallName As String = String.Empty
 
         ' ショップに紐づくモールＩＤを取得する
-        Using objStatDb As New XmlDb(".\Data", "Shops.xml", System.Text.Encoding.UTF8)
+        Using objShopDb As New XmlDb(".\Data", "Shops.xml", System.Text.Encoding.UTF8)
             ' The selected ID goes into the filter text unquoted.
-            If objStatDb.SelectValue(strMallID, "MallID", _
+            If objShopDb.SelectValue(strMallID, "MallID", _
                                      "ShopID = " + cboShop.SelectedValue.ToString, "", "", "", Nothing) Then
                 ' モールＩＤからモール名を取得する
                 Using objMallDb As New XmlDb(".\Data", "Malls.xml", System.Text.Encoding.UTF8)

@@ -411,7 +411,7 @@ Public Class frmMain
         Dim DispTable As New DataTable
         Dim s As String
 
-        Dim dt As DataTable, mt As DataTable, mlt As DataTable, stt As DataTable, tt As DataTable
+        Dim OrderTable As DataTable, ShopTable As DataTable, MallTable As DataTable, DelivererTable As DataTable, TimeTable As DataTable
         Dim odr As DataRow, shp As DataRow, mall As DataRow, stat As DataRow, tm As DataRow, dlv As DataRow
 
         'テーブル生成
@@ -420,41 +420,41 @@ Public Class frmMain
         Next
 
         Try
-            dt = Me.BaseData.Tables("Orders")
+            OrderTable = Me.BaseData.Tables("Orders")
             ' Keys are set on every display so that Rows.Find works below. Setting a key fails if
             ' the column has duplicate or null values, which lands in the Catch and aborts the
             ' display.
-            dt.PrimaryKey = New DataColumn() {dt.Columns("OrderID")}
+            OrderTable.PrimaryKey = New DataColumn() {OrderTable.Columns("OrderID")}
 
-            mt = Me.BaseData.Tables("Shops")
-            mt.PrimaryKey = New DataColumn() {mt.Columns("ShopID")}
+            ShopTable = Me.BaseData.Tables("Shops")
+            ShopTable.PrimaryKey = New DataColumn() {ShopTable.Columns("ShopID")}
 
-            mlt = Me.BaseData.Tables("Malls")
-            mlt.PrimaryKey = New DataColumn() {mlt.Columns("MallID")}
+            MallTable = Me.BaseData.Tables("Malls")
+            MallTable.PrimaryKey = New DataColumn() {MallTable.Columns("MallID")}
 
-            stt = Me.BaseData.Tables("Deliverers")
-            stt.PrimaryKey = New DataColumn() {stt.Columns("DelivererID")}
+            DelivererTable = Me.BaseData.Tables("Deliverers")
+            DelivererTable.PrimaryKey = New DataColumn() {DelivererTable.Columns("DelivererID")}
 
-            tt = Me.BaseData.Tables("Times")
-            tt.PrimaryKey = New DataColumn() {tt.Columns("TimeID")}
+            TimeTable = Me.BaseData.Tables("Times")
+            TimeTable.PrimaryKey = New DataColumn() {TimeTable.Columns("TimeID")}
 
-            Dim sst As DataTable = Me.BaseData.Tables("Stats")
-            sst.PrimaryKey = New DataColumn() {sst.Columns("StatID")}
+            Dim StatTable As DataTable = Me.BaseData.Tables("Stats")
+            StatTable.PrimaryKey = New DataColumn() {StatTable.Columns("StatID")}
 
-            For Each odr In dt.Rows
+            For Each odr In OrderTable.Rows
                 ' A missing ID returns Nothing, which ParseNull turns into a blank cell. Shops,
                 ' Malls, Deliverers and Times hold only rows with DelFlag False, so an order
                 ' pointing at a deleted master row also shows blank.
-                shp = mt.Rows.Find(odr("ShopID").ToString)
+                shp = ShopTable.Rows.Find(odr("ShopID").ToString)
                 ' This is reset for every order, so an order whose shop is missing does not keep
                 ' the mall found for the previous order.
                 mall = Nothing
                 If shp IsNot Nothing Then
-                    mall = mlt.Rows.Find(shp("MallID").ToString)
+                    mall = MallTable.Rows.Find(shp("MallID").ToString)
                 End If
-                dlv = stt.Rows.Find(odr("DelivererID").ToString)
-                tm = tt.Rows.Find(odr("TimeID").ToString)
-                stat = sst.Rows.Find(odr("StatID").ToString)
+                dlv = DelivererTable.Rows.Find(odr("DelivererID").ToString)
+                tm = TimeTable.Rows.Find(odr("TimeID").ToString)
+                stat = StatTable.Rows.Find(odr("StatID").ToString)
 
                 'データ行生成
                 Dim dr As DataRow = DispTable.NewRow

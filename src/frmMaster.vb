@@ -236,9 +236,9 @@ Public Class frmMaster
                 txtDelivererName.Text = drwData("DelivererName").ToString
                 ' TimeID stores the checked IDs joined by commas. For example, "1,3" checks the
                 ' items whose IDs are 1 and 3.
-                Dim sary As String() = Split(drwData("TimeID").ToString, ",")
+                Dim arrTimeIDs As String() = Split(drwData("TimeID").ToString, ",")
                 For idx As Integer = 0 To lstTime.Items.Count - 1
-                    lstTime.SetItemChecked(idx, sary.Contains(lstTimeIDs(idx)))
+                    lstTime.SetItemChecked(idx, arrTimeIDs.Contains(lstTimeIDs(idx)))
                 Next
                 txtDelivererURL.Text = drwData("DelivererURL").ToString
                 txtDelivererRemark.Text = drwData("Remark").ToString
